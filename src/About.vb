@@ -1,0 +1,9 @@
+Public Class About
+    ''' <summary>
+    ''' Controls exist only after InitializeComponent has run.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class
