@@ -1,4 +1,4 @@
-Public Class About
+Partial Public Class frmAbout
     ''' <summary>
     ''' Controls exist only after InitializeComponent has run.
     ''' </summary>

@@ -45,5 +45,143 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        
+        Friend ReadOnly Property PrimaryPropertyName() As String
+            Get
+                Return ResourceManager.GetString("PrimaryPropertyName", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property MsgImportFailed() As String
+            Get
+                Return ResourceManager.GetString("MsgImportFailed", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property MainApplTitle() As String
+            Get
+                Return ResourceManager.GetString("MainApplTitle", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColNum() As String
+            Get
+                Return ResourceManager.GetString("CSVColNum", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColChName() As String
+            Get
+                Return ResourceManager.GetString("CSVColChName", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColChNum() As String
+            Get
+                Return ResourceManager.GetString("CSVColChNum", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColChFrequency() As String
+            Get
+                Return ResourceManager.GetString("CSVColChFrequency", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColChVideoPID() As String
+            Get
+                Return ResourceManager.GetString("CSVColChVideoPID", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVColAudioPID() As String
+            Get
+                Return ResourceManager.GetString("CSVColAudioPID", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVDelimitation() As String
+            Get
+                Return ResourceManager.GetString("CSVDelimitation", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property PrimaryPropertyNotFoundError() As String
+            Get
+                Return ResourceManager.GetString("PrimaryPropertyNotFoundError", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ArgumEx_SignatureArray() As String
+            Get
+                Return ResourceManager.GetString("ArgumEx_SignatureArray", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ArgumEx_SignatureArray2() As String
+            Get
+                Return ResourceManager.GetString("ArgumEx_SignatureArray2", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ArgumEx_SignaturaArraySmall() As String
+            Get
+                Return ResourceManager.GetString("ArgumEx_SignaturaArraySmall", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ToStringSignString() As String
+            Get
+                Return ResourceManager.GetString("ToStringSignString", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ExportResult() As String
+            Get
+                Return ResourceManager.GetString("ExportResult", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Copy_Done() As String
+            Get
+                Return ResourceManager.GetString("Copy_Done", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ExpTxtTitleDialog() As String
+            Get
+                Return ResourceManager.GetString("ExpTxtTitleDialog", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property CSVFilterStr() As String
+            Get
+                Return ResourceManager.GetString("CSVFilterStr", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ExpTxtFileName() As String
+            Get
+                Return ResourceManager.GetString("ExpTxtFileName", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TimeFormatDialog() As String
+            Get
+                Return ResourceManager.GetString("TimeFormatDialog", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TxtExtension() As String
+            Get
+                Return ResourceManager.GetString("TxtExtension", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ApplicationTitle() As String
+            Get
+                Return ResourceManager.GetString("ApplicationTitle", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
