@@ -27,7 +27,7 @@ Public NotInheritable Class CountryChannelTable
             Dim reader As New StreamReader(stream)
             While Not reader.EndOfStream
                 Dim line As String = reader.ReadLine()
-                Dim parts As String() = Split(line, "")
+                Dim parts As String() = Split(line, vbTab)
                 ' Lines without exactly three fields, or with a field that is not an integer, are
                 ' skipped.
                 If parts.Length = 3 Then
