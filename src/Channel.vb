@@ -182,6 +182,21 @@ Public Class Channel
         End Get
     End Property
 
+    ''' <summary>
+    ''' The frequency in MHz with the channel number that the country table loaded now gives it.
+    ''' </summary>
+    Public ReadOnly Property FrequencyFormatted() As String
+        Get
+            Return String.Format("{0:0.000} MHz (CH {1})", FrequencyMHz, CountryChannelTable.LookupChannelNumber(Frequency))
+        End Get
+    End Property
+
+    Public ReadOnly Property VideoFormat() As Short
+        Get
+            Return BinaryHelper.ReadInt16(_data, VIDEO_STREAM_TYPE_OFFSET)
+        End Get
+    End Property
+
     Public ReadOnly Property RawData() As String
         Get
             Return BinaryHelper.DumpHex(_data)

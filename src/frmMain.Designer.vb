@@ -172,7 +172,7 @@ Partial Class frmMain
         '
         'AudioPID
         '
-        Me.AudioPID.DataPropertyName = "AudioPID"
+        Me.AudioPID.DataPropertyName = "AudioPIDs"
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.AudioPID.DefaultCellStyle = DataGridViewCellStyle6
         Me.AudioPID.HeaderText = "AudioPID"
@@ -182,7 +182,7 @@ Partial Class frmMain
         '
         'RawData
         '
-        Me.RawData.DataPropertyName = "RawStreamInfo"
+        Me.RawData.DataPropertyName = "RawData"
         DataGridViewCellStyle7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.RawData.DefaultCellStyle = DataGridViewCellStyle7

@@ -70,6 +70,9 @@ Public Class frmMain
         ' This replaces the design-time type with the live instance. Without it, edits would not
         ' reach list.
         ChannelsBindingSource.DataSource = list
+        ' Binding the grid again maps its columns to the live list's properties.
+        dgv.DataSource = Nothing
+        dgv.DataSource = ChannelsBindingSource
         ChannelsBindingSource.RaiseListChangedEvents = True
         UpdateRawDataVis()
         SetTitle()
