@@ -201,7 +201,7 @@ Public Class frmMain
                     ext = ".txt"
                 End If
 
-                list.ExportText(path, ext)
+                list.ExportText(path, vbTab)
 
                 Return True
             End With
