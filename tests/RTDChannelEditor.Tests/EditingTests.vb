@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Runtime.Serialization.Formatters.Binary
-
 Public Class EditingTests
 
     Private Shared Function FourChannels() As ChannelList
