@@ -223,6 +223,7 @@ Public Class frmMain
 
         list.ResetList()
         filepath = String.Empty
+        SetTitle()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOpen.Click, OpenToolStripMenuItem.Click
