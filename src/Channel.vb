@@ -135,13 +135,18 @@ Public Class Channel
         End Get
         Set(value As String)
             value = value.Trim()
-            Dim chNameLength As Integer = value.Length
+            ' The name is cut to NAME_MAX_LEN bytes so it cannot run into the frequency field.
+            Do While System.Text.Encoding.UTF8.GetByteCount(value) > NAME_MAX_LEN
+                value = value.Remove(value.Length - 1)
+            Loop
+            ' The stored length counts UTF-8 bytes, as the getter reads them back.
+            Dim chNameLength As Integer = System.Text.Encoding.UTF8.GetByteCount(value)
             ' An empty or all-blank name leaves the record unchanged.
             If (chNameLength = 0) Then
                 Return
             End If
             Array.Copy(BitConverter.GetBytes(chNameLength + 1), 0, _data, NAME_LEN_OFFSET, 4)
-            System.Text.Encoding.UTF8.GetBytes(value, 0, chNameLength, _data, NAME_OFFSET)
+            System.Text.Encoding.UTF8.GetBytes(value, 0, value.Length, _data, NAME_OFFSET)
 
             ' !!! IMPORTANT! Zero all remaining code
             For i As Integer = NAME_OFFSET + chNameLength To NAME_OFFSET + NAME_MAX_LEN

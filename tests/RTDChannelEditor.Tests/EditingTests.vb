@@ -44,6 +44,13 @@ Public Class EditingTests
         Assert.Equal(6, BitConverter.ToInt32(channel._data, 4))
         Assert.Equal("Rai 1", channel.Name)
         Assert.True(list.IsModified)
+
+        ' A name is cut to 32 bytes and never runs into the frequency; the length counts bytes.
+        channel.Name = New String("x"c, 45)
+        Assert.Equal(New String("x"c, 32), channel.Name)
+        Assert.Equal(0, channel.Frequency)
+        channel.Name = "Rete Città"
+        Assert.Equal("Rete Città", channel.Name)
     End Sub
 
     <Fact>
