@@ -24,9 +24,9 @@ Friend NotInheritable Class ChannelList
 	Private Shared ReadOnly PrimaryPropertyName As String = GetType(Channel).GetProperty(My.Resources.PrimaryPropertyName).Name
 
 	Public Function LoadFile(fileName As String) As Boolean
-		Dim fs As New IO.FileStream(fileName, IO.FileMode.Open)
-		LoadFile = LoadFromStream(fs)
-		fs.Close()
+		Using fs As New IO.FileStream(fileName, IO.FileMode.Open)
+			LoadFile = LoadFromStream(fs)
+		End Using
 	End Function
 
 	Public Function LoadFromStream(stream As IO.Stream) As Boolean
@@ -48,7 +48,7 @@ Friend NotInheritable Class ChannelList
 		If Array.IndexOf(_validSignatures, FileSignature) < 0 AndAlso
 			MsgBox(String.Format(My.Resources.MsgImportFailed, _
 				My.Resources.MainApplTitle, FileSignature), _
-				vbCritical Or vbOKCancel Or vbDefaultButton2 Or vbAbortRetryIgnore) = vbCancel Then
+				vbCritical Or vbOKCancel Or vbDefaultButton2) = vbCancel Then
 			Return False
 		End If
 
@@ -143,35 +143,37 @@ Friend NotInheritable Class ChannelList
 	End Function
 
 	Public Function SaveFile(fileName As String) As Boolean
-		' The FileStream is closed by SaveToStream.
-		Return Me.SaveToStream(New IO.FileStream(fileName, IO.FileMode.Create))
+		' SaveToStream closes the FileStream; Using also closes it when a step throws.
+		Using fs As New IO.FileStream(fileName, IO.FileMode.Create)
+			Return Me.SaveToStream(fs)
+		End Using
 	End Function
 
 	Public Function ExportText(fileName As String, delimiter As String) As Boolean
 		Try
-			Dim sw As New IO.StreamWriter(fileName, False, System.Text.Encoding.Default)
-			Dim textTitles() As String = New String() {
-				My.Resources.CSVColNum, My.Resources.CSVColChName,
-				My.Resources.CSVColChNum, My.Resources.CSVColChFrequency,
-				My.Resources.CSVColChVideoPID, My.Resources.CSVColAudioPID}
-			sw.WriteLine(String.Join(delimiter, textTitles))
+			Using sw As New IO.StreamWriter(fileName, False, System.Text.Encoding.Default)
+				Dim textTitles() As String = New String() {
+					My.Resources.CSVColNum, My.Resources.CSVColChName,
+					My.Resources.CSVColChNum, My.Resources.CSVColChFrequency,
+					My.Resources.CSVColChVideoPID, My.Resources.CSVColAudioPID}
+				sw.WriteLine(String.Join(delimiter, textTitles))
 
-			For Each chan As Channel In Me
-				sw.Write(CInt(chan.Number))
-				sw.Write(delimiter)
-				sw.Write(My.Resources.CSVDelimitation, chan.Name)
-				sw.Write(delimiter)
-				sw.Write(chan.ChannelNumber)
-				sw.Write(delimiter)
-				sw.Write(chan.Frequency)
-				sw.Write(delimiter)
-				sw.Write(CInt(chan.VideoPID))
-				sw.Write(delimiter)
-				sw.Write(My.Resources.CSVDelimitation, chan.AudioPIDs)
-				sw.WriteLine()
-			Next
-			sw.Close()
-			sw.Dispose()
+				For Each chan As Channel In Me
+					sw.Write(CInt(chan.Number))
+					sw.Write(delimiter)
+					sw.Write(My.Resources.CSVDelimitation, chan.Name)
+					sw.Write(delimiter)
+					sw.Write(chan.ChannelNumber)
+					sw.Write(delimiter)
+					sw.Write(chan.Frequency)
+					sw.Write(delimiter)
+					sw.Write(CInt(chan.VideoPID))
+					sw.Write(delimiter)
+					sw.Write(My.Resources.CSVDelimitation, chan.AudioPIDs)
+					sw.WriteLine()
+				Next
+				sw.Close()
+			End Using
 			Return True
 		Catch ex As Exception
 			ErrorReporter.ReportException(ex)
@@ -193,6 +195,7 @@ Friend NotInheritable Class ChannelList
 	Public Sub InsertChannels(index As Integer, enumerable As IEnumerable(Of Channel))
 		For Each chan As Channel In enumerable
 			Insert(index, chan)
+			chan._owner = Me
 			index += 1
 		Next
 	End Sub
@@ -275,6 +278,7 @@ Friend NotInheritable Class ChannelList
 	Protected Overrides Sub RemoveSortCore()
 		_sortDirection = ListSortDirection.Ascending
 		_sortProperty = Nothing
+		_isSorted = False
 	End Sub
 
 	Public Function IsSortedByName() As Boolean

@@ -66,6 +66,12 @@ Public Class EditingTests
         Assert.Equal({"B", "C"}, pasted.Select(Function(c) c.Name))
         Assert.Equal(list(1)._data, pasted(0)._data)
         Assert.NotSame(list(1)._data, pasted(0)._data)
+
+        list.InsertChannels(0, pasted)
+        list.IsModified = False
+        pasted(1).Name = "Z"
+        Assert.True(list.IsModified)
+        Assert.Equal("BZABCD", Names(list))
     End Sub
 
     <Fact>
