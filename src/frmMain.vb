@@ -260,13 +260,15 @@ Public Class frmMain
         If items.Length = 0 Then Return
 
         Dim index As Integer = list.IndexOf(items(0))
-        ' The selection is handled as one block of items.Length rows starting at the topmost
-        ' selected channel. Example: with 10 channels and 2 selected at index 7, 7 + 2 = 9 is not
-        ' above 9, so the block moves to 8 and 9. At index 8 the block already ends the list and
-        ' nothing moves.
+        ' The selected channels are taken out and put back as one block of items.Length rows, one
+        ' row below where the topmost selected channel stood. Example: with 10 channels and 2
+        ' selected at index 7, 7 + 2 = 9 is not above 9, so the block moves to 8 and 9. At index 8
+        ' the block already ends the list and nothing moves.
         If index + items.Length > list.Count - 1 Then Return
 
-        list.RemoveChannels(index, items.Length)
+        For Each c As Channel In items
+            list.Remove(c)
+        Next
         list.InsertChannels(index + 1, items)
         ' ResetBindings rebuilds the rows, so the selection is restored by channel reference
         ' rather than by row index.
@@ -282,7 +284,9 @@ Public Class frmMain
         ' An index of 0 means the block already starts the list.
         If index < 1 Then Return
 
-        list.RemoveChannels(index, items.Length)
+        For Each c As Channel In items
+            list.Remove(c)
+        Next
         list.InsertChannels(index - 1, items)
         ChannelsBindingSource.ResetBindings(True)
         SetSelectedChannel(items)
@@ -504,7 +508,9 @@ Public Class frmMain
         End If
 
         For j As Integer = 0 To arr.Length - 1
-            ' The owner link is set before insertion, matching the rule used by Delete.
+            ' Each paste inserts new copies, so pasted rows never share a record. The owner link is
+            ' set before insertion, matching the rule used by Delete.
+            arr(j) = New Channel(CType(arr(j)._data.Clone(), Byte()))
             arr(j)._owner = list
             ChannelsBindingSource.Insert(i + j, arr(j))
         Next

@@ -43,6 +43,70 @@ Public Class FormTests
         form.Close()
     End Sub
 
+    ''' <summary>
+    ''' Loads channels A, B, C and D into the window's list as File > Open does.
+    ''' </summary>
+    Private Shared Function ShowMainWithChannels() As DataGridView
+        Dim grid As DataGridView = ShowMain("ITALY", False).RawData.DataGridView
+        Dim source As BindingSource = DirectCast(grid.DataSource, BindingSource)
+        Assert.True(DirectCast(source.DataSource, ChannelList).LoadFromStream(New MemoryStream(FileBytes(4, Record(1, "A", 0), Record(2, "B", 0), Record(3, "C", 0), Record(4, "D", 0)))))
+        source.ResetBindings(True)
+        Return grid
+    End Function
+
+    Private Shared Sub SelectRowsAndClick(grid As DataGridView, button As String, ParamArray rows() As Integer)
+        grid.ClearSelection()
+        For Each row As Integer In rows
+            grid.Rows(row).Selected = True
+        Next
+        DirectCast(grid.FindForm().Controls("ToolStrip1"), ToolStrip).Items(button).PerformClick()
+    End Sub
+
+    Private Shared Function Names(grid As DataGridView) As String
+        Return String.Join("", DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList).Select(Function(c) c.Name))
+    End Function
+
+    ''' <summary>
+    ''' Closing asks to save a modified list in a modal box, so the list is marked saved first.
+    ''' </summary>
+    Private Shared Sub CloseUnsaved(grid As DataGridView)
+        DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList).IsModified = False
+        grid.FindForm().Close()
+    End Sub
+
+    <Fact>
+    Public Sub MoveDownAndUp_MoveTheSelectedChannelsOnly()
+        Dim grid As DataGridView = ShowMainWithChannels()
+
+        SelectRowsAndClick(grid, "cmdMoveDown", 1, 2)
+        Assert.Equal("ADBC", Names(grid))
+        SelectRowsAndClick(grid, "cmdMoveUp", 2, 3)
+        Assert.Equal("ABCD", Names(grid))
+
+        ' Rows that are not next to each other are gathered into one block.
+        SelectRowsAndClick(grid, "cmdMoveDown", 0, 2)
+        Assert.Equal("BACD", Names(grid))
+        SelectRowsAndClick(grid, "cmdMoveUp", 1, 3)
+        Assert.Equal("ADBC", Names(grid))
+        CloseUnsaved(grid)
+    End Sub
+
+    <Fact>
+    Public Sub CopyPaste_EachPasteInsertsItsOwnCopiesAboveTheSelectedRow()
+        Dim grid As DataGridView = ShowMainWithChannels()
+        Dim list As ChannelList = DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList)
+
+        SelectRowsAndClick(grid, "cmdCopy", 1)
+        SelectRowsAndClick(grid, "cmdPaste", 0)
+        SelectRowsAndClick(grid, "cmdPaste", 0)
+        Assert.Equal("BBABCD", Names(grid))
+
+        list(0).Name = "X"
+        Assert.Equal("XBABCD", Names(grid))
+        Assert.True(list.IsModified)
+        CloseUnsaved(grid)
+    End Sub
+
     <Fact>
     Public Sub Country_ClickLoadsThatTableAndChecksOnlyItsItem()
         Dim form As frmMain = ShowMain("ITALY", False)
