@@ -24,26 +24,27 @@ Public NotInheritable Class CountryChannelTable
             ' The resource is looked up by the enum member's name; a missing resource throws, and
             ' that is reported through the Catch below.
             Dim stream As Stream = Assembly.GetExecutingAssembly().GetManifestResourceStream("" & country.ToString() & "")
-            Dim reader As New StreamReader(stream)
-            While Not reader.EndOfStream
-                Dim line As String = reader.ReadLine()
-                Dim parts As String() = Split(line, vbTab)
-                ' Lines without exactly three fields, or with a field that is not an integer, are
-                ' skipped.
-                If parts.Length = 3 Then
-                    Dim record As New FrequencyRecord()
-                    If Not Integer.TryParse(parts(0), record.ChannelNumber) Then
-                        Continue While
+            Using reader As New StreamReader(stream)
+                While Not reader.EndOfStream
+                    Dim line As String = reader.ReadLine()
+                    Dim parts As String() = Split(line, vbTab)
+                    ' Lines without exactly three fields, or with a field that is not an integer, are
+                    ' skipped.
+                    If parts.Length = 3 Then
+                        Dim record As New FrequencyRecord()
+                        If Not Integer.TryParse(parts(0), record.ChannelNumber) Then
+                            Continue While
+                        End If
+                        If Not Integer.TryParse(parts(1), record.Frequency) Then
+                            Continue While
+                        End If
+                        If Not Integer.TryParse(parts(2), record.Spare) Then
+                            Continue While
+                        End If
+                        _frequencies.Add(record)
                     End If
-                    If Not Integer.TryParse(parts(1), record.Frequency) Then
-                        Continue While
-                    End If
-                    If Not Integer.TryParse(parts(2), record.Spare) Then
-                        Continue While
-                    End If
-                    _frequencies.Add(record)
-                End If
-            End While
+                End While
+            End Using
             result = True
         Catch ex As Exception
             ErrorReporter.ReportException(ex)

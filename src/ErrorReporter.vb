@@ -1,9 +1,10 @@
 Public NotInheritable Class ErrorReporter
 
     Public Shared Sub ShowMessage(ByVal info As String)
-        Dim err As New PreviewForm()
-        err.SetMessageText(info)
-        err.ShowDialog()
+        Using err As New PreviewForm()
+            err.SetMessageText(info)
+            err.ShowDialog()
+        End Using
     End Sub
 
     Public Shared Sub ShowFormattedMessage(ByVal info As String, ByVal args As Object())

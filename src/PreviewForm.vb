@@ -2,6 +2,7 @@ Imports System.IO
 
 Friend NotInheritable Class PreviewForm
 	Dim myFont As System.Drawing.Font = New System.Drawing.Font("Courier New", 10)
+	Dim printLine As Integer
 
 	Public Sub New()
 
@@ -33,6 +34,7 @@ Friend NotInheritable Class PreviewForm
 	Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
 		Me.PD.DocumentName = "Esportazione"
 
+		RemoveHandler Me.PD.PrintPage, AddressOf Me.pd_PrintPage
 		AddHandler Me.PD.PrintPage, AddressOf Me.pd_PrintPage
 		Me.PPW.Document.DocumentName = "Esportazione"
 
@@ -55,17 +57,24 @@ Friend NotInheritable Class PreviewForm
 		Dim scount As Integer = 0
 		Dim locationX As Single
 		Dim locationY As Single
+		Dim lines() As String = Me.txtMessage.Lines
 		locationX = e.MarginBounds.Left
 		locationY = e.MarginBounds.Top
 		barcount = e.MarginBounds.Height / Me.myFont.GetHeight(e.Graphics)
 
 		If Me.txtMessage.Text <> String.Empty Then
 			BaseY = locationY
-			' The whole text is drawn in one call on one page; HasMorePages is always False, so
-			' text past the page bottom is not printed.
-			e.Graphics.DrawString(Me.txtMessage.Text, Me.myFont, Brushes.Black, locationX, BaseY, New StringFormat())
+			' Each page takes the next barcount lines, from the first line not printed yet.
+			Do While scount < Int(barcount) AndAlso printLine < lines.Length
+				e.Graphics.DrawString(lines(printLine), Me.myFont, Brushes.Black, locationX, BaseY + scount * Me.myFont.GetHeight(e.Graphics), New StringFormat())
+				scount += 1
+				printLine += 1
+			Loop
 		End If
-		e.HasMorePages = False
+		' More pages follow while a page printed lines and some are left.
+		e.HasMorePages = printLine > 0 AndAlso printLine < lines.Length
+		' The next print, or the print after the preview, starts again at the first line.
+		If Not e.HasMorePages Then printLine = 0
 	End Sub
 #End Region
 

@@ -165,4 +165,28 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ErrorReport_PrintsALongMessageOnAsManyPagesAsItNeeds()
+        Using form As New PreviewForm(), page As New Bitmap(300, 400), graphics As Graphics = Graphics.FromImage(page)
+            form.SetMessageText(String.Join(vbCrLf, Enumerable.Range(1, 100)))
+            Dim printPage As Reflection.MethodInfo = GetType(PreviewForm).GetMethod("pd_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim pages As New List(Of Integer)
+
+            For Each print As Integer In {1, 2}
+                Dim count As Integer = 0
+                Dim args As Printing.PrintPageEventArgs
+                Do
+                    args = New Printing.PrintPageEventArgs(graphics, New Rectangle(0, 0, 300, 400), New Rectangle(0, 0, 300, 400), Nothing)
+                    printPage.Invoke(form, {form.PD, args})
+                    count += 1
+                Loop While args.HasMorePages AndAlso count < 100
+                pages.Add(count)
+            Next
+
+            ' About 25 lines fit on a page; a second print starts again at the first line.
+            Assert.InRange(pages(0), 3, 6)
+            Assert.Equal(pages(0), pages(1))
+        End Using
+    End Sub
+
 End Class
