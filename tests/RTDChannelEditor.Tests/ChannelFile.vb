@@ -42,6 +42,10 @@ Friend Module ChannelFile
         Return stream.ToArray()
     End Function
 
+    Public Function Names(list As ChannelList) As String
+        Return String.Join("", list.Select(Function(c) c.Name))
+    End Function
+
     Public Function Load(ParamArray records()() As Byte) As ChannelList
         Dim list As New ChannelList()
         Assert.True(list.LoadFromStream(New MemoryStream(FileBytes(records.Length, records))))

@@ -4,10 +4,6 @@ Public Class EditingTests
         Return Load(Record(1, "A", 0), Record(2, "B", 0), Record(3, "C", 0), Record(4, "D", 0))
     End Function
 
-    Private Shared Function Names(list As ChannelList) As String
-        Return String.Join("", list.Select(Function(c) c.Name))
-    End Function
-
     <Fact>
     Public Sub MoveDownAndUp_KeepTheBlockTogether()
         Dim list As ChannelList = FourChannels()

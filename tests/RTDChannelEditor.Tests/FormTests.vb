@@ -48,9 +48,8 @@ Public Class FormTests
     ''' </summary>
     Private Shared Function ShowMainWithChannels() As DataGridView
         Dim grid As DataGridView = ShowMain("ITALY", False).RawData.DataGridView
-        Dim source As BindingSource = DirectCast(grid.DataSource, BindingSource)
-        Assert.True(DirectCast(source.DataSource, ChannelList).LoadFromStream(New MemoryStream(FileBytes(4, Record(1, "A", 0), Record(2, "B", 0), Record(3, "C", 0), Record(4, "D", 0)))))
-        source.ResetBindings(True)
+        Assert.True(ChannelsOf(grid).LoadFromStream(New MemoryStream(FileBytes(4, Record(1, "A", 0), Record(2, "B", 0), Record(3, "C", 0), Record(4, "D", 0)))))
+        DirectCast(grid.DataSource, BindingSource).ResetBindings(True)
         Return grid
     End Function
 
@@ -62,15 +61,15 @@ Public Class FormTests
         DirectCast(grid.FindForm().Controls("ToolStrip1"), ToolStrip).Items(button).PerformClick()
     End Sub
 
-    Private Shared Function Names(grid As DataGridView) As String
-        Return String.Join("", DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList).Select(Function(c) c.Name))
+    Private Shared Function ChannelsOf(grid As DataGridView) As ChannelList
+        Return DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList)
     End Function
 
     ''' <summary>
     ''' Closing asks to save a modified list in a modal box, so the list is marked saved first.
     ''' </summary>
     Private Shared Sub CloseUnsaved(grid As DataGridView)
-        DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList).IsModified = False
+        ChannelsOf(grid).IsModified = False
         grid.FindForm().Close()
     End Sub
 
@@ -79,30 +78,30 @@ Public Class FormTests
         Dim grid As DataGridView = ShowMainWithChannels()
 
         SelectRowsAndClick(grid, "cmdMoveDown", 1, 2)
-        Assert.Equal("ADBC", Names(grid))
+        Assert.Equal("ADBC", Names(ChannelsOf(grid)))
         SelectRowsAndClick(grid, "cmdMoveUp", 2, 3)
-        Assert.Equal("ABCD", Names(grid))
+        Assert.Equal("ABCD", Names(ChannelsOf(grid)))
 
         ' Rows that are not next to each other are gathered into one block.
         SelectRowsAndClick(grid, "cmdMoveDown", 0, 2)
-        Assert.Equal("BACD", Names(grid))
+        Assert.Equal("BACD", Names(ChannelsOf(grid)))
         SelectRowsAndClick(grid, "cmdMoveUp", 1, 3)
-        Assert.Equal("ADBC", Names(grid))
+        Assert.Equal("ADBC", Names(ChannelsOf(grid)))
         CloseUnsaved(grid)
     End Sub
 
     <Fact>
     Public Sub CopyPaste_EachPasteInsertsItsOwnCopiesAboveTheSelectedRow()
         Dim grid As DataGridView = ShowMainWithChannels()
-        Dim list As ChannelList = DirectCast(DirectCast(grid.DataSource, BindingSource).DataSource, ChannelList)
+        Dim list As ChannelList = ChannelsOf(grid)
 
         SelectRowsAndClick(grid, "cmdCopy", 1)
         SelectRowsAndClick(grid, "cmdPaste", 0)
         SelectRowsAndClick(grid, "cmdPaste", 0)
-        Assert.Equal("BBABCD", Names(grid))
+        Assert.Equal("BBABCD", Names(list))
 
         list(0).Name = "X"
-        Assert.Equal("XBABCD", Names(grid))
+        Assert.Equal("XBABCD", Names(list))
         Assert.True(list.IsModified)
         CloseUnsaved(grid)
     End Sub
