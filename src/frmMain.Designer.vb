@@ -255,7 +255,7 @@ Partial Class frmMain
         'cmdDelete
         '
         Me.cmdDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.cmdDelete.Image = Resources2.GetBitmap1()
+        Me.cmdDelete.Image = Global.RTDChannelEditor.My.Resources.Resources.DeleteImage
         Me.cmdDelete.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.cmdDelete.Name = "cmdDelete"
         Me.cmdDelete.Size = New System.Drawing.Size(23, 22)
@@ -296,7 +296,7 @@ Partial Class frmMain
         'cmdMoveDown
         '
         Me.cmdMoveDown.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.cmdMoveDown.Image = Resources2.GetBitmap2()
+        Me.cmdMoveDown.Image = Global.RTDChannelEditor.My.Resources.Resources.MoveDownImage
         Me.cmdMoveDown.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.cmdMoveDown.Name = "cmdMoveDown"
         Me.cmdMoveDown.Size = New System.Drawing.Size(23, 22)
@@ -306,7 +306,7 @@ Partial Class frmMain
         'cmdMoveUp
         '
         Me.cmdMoveUp.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.cmdMoveUp.Image = Resources2.GetBitmap3()
+        Me.cmdMoveUp.Image = Global.RTDChannelEditor.My.Resources.Resources.MoveUpImage
         Me.cmdMoveUp.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.cmdMoveUp.Name = "cmdMoveUp"
         Me.cmdMoveUp.Size = New System.Drawing.Size(23, 22)
@@ -435,7 +435,7 @@ Partial Class frmMain
         '
         'DeleteToolStripMenuItem
         '
-        Me.DeleteToolStripMenuItem.Image = Resources2.GetBitmap1()
+        Me.DeleteToolStripMenuItem.Image = Global.RTDChannelEditor.My.Resources.Resources.DeleteImage
         Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
         Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
         Me.DeleteToolStripMenuItem.Text = "Delete"

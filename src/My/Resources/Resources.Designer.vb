@@ -183,5 +183,23 @@ Namespace My.Resources
                 Return ResourceManager.GetString("ApplicationTitle", resourceCulture)
             End Get
         End Property
+        
+        Friend ReadOnly Property DeleteImage() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("DeleteImage", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property MoveDownImage() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("MoveDownImage", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property MoveUpImage() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("MoveUpImage", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
