@@ -10,7 +10,7 @@ Friend NotInheritable Class ChannelList
 	''' Lista modificata da file o senza aver mai salvato
 	''' </summary>
 	Friend IsModified As Boolean
-	Private _bufLenght As Integer
+	Private _recordLength As Integer
 	''' <summary>
 	''' Only these signatures load without a prompt; any other value asks the user before going on.
 	''' </summary>
@@ -33,7 +33,7 @@ Friend NotInheritable Class ChannelList
 		' Pulisco la lista prima del load
 		ResetList()
 
-		_bufLenght = 544
+		_recordLength = 544
 		' Length is needed below to size the records, so a non-seekable stream is copied to memory
 		' first; the copy closes the original stream.
 		If Not stream.CanSeek Then stream = ReadAllToMemory(stream)
@@ -57,17 +57,17 @@ Friend NotInheritable Class ChannelList
 		_subSignature = FileSignature And &HFF
 
 		' Leggo il numero di canali
-		Dim ChanDataSize As Integer = BitConverter.ToInt32(B, 4)
+		Dim ChannelCount As Integer = BitConverter.ToInt32(B, 4)
 		' The 12 bytes are the 8-byte header plus the 4-byte trailing checksum; a negative count
 		' or one larger than the remaining bytes is rejected.
-		If ChanDataSize < 0 OrElse stream.Length - 12 < ChanDataSize Then Return False
+		If ChannelCount < 0 OrElse stream.Length - 12 < ChannelCount Then Return False
 		' Record size is derived from the file, e.g. 100 channels in 54412 bytes gives (54412 -
 		' 12) \ 100 = 544; any remainder is dropped. With zero channels the default 544 stays.
-		If ChanDataSize > 0 Then _bufLenght = CInt((stream.Length - 12) \ ChanDataSize)
+		If ChannelCount > 0 Then _recordLength = CInt((stream.Length - 12) \ ChannelCount)
 
 		' Ciclo per letture PID e costruzione elenco lista
-		For i As Integer = 0 To ChanDataSize - 1
-			Dim bufTmp(_bufLenght - 1) As Byte
+		For i As Integer = 0 To ChannelCount - 1
+			Dim bufTmp(_recordLength - 1) As Byte
 			Dim offSet As Integer = 0
 			' Read may return fewer bytes than asked, so loop until the record is full; running
 			' out mid-record fails the load and keeps the channels already added.
@@ -110,12 +110,12 @@ Friend NotInheritable Class ChannelList
 	Public Function SaveToStream(stream As IO.Stream) As Boolean
 		' Saving always sorts by the primary property ascending first, so the file order never
 		' depends on the current view sort.
-		SortByName()
+		SortByNumber()
 		' Testata lista PID
 		Const SignatureLen As Integer = 8
-		' bufLen is the upper bound, so the array holds 8 + Count * _bufLenght bytes, e.g. 3
+		' bufLen is the upper bound, so the array holds 8 + Count * _recordLength bytes, e.g. 3
 		' channels of 544 give 1640.
-		Dim bufLen As Integer = SignatureLen + Count * _bufLenght - 1
+		Dim bufLen As Integer = SignatureLen + Count * _recordLength - 1
 		Dim bufList(bufLen) As Byte
 		' Inserisco nel buffer di controllo la Signature
 		Array.Copy(BitConverter.GetBytes(_signature), 0, bufList, 0, 4)
@@ -125,10 +125,10 @@ Friend NotInheritable Class ChannelList
 		' Raggruppo in un solo buffer tutti PIDs
 		Dim pointer As Integer = SignatureLen
 		For Each chan As Channel In Me
-			' Records sit every _bufLenght bytes, so each _data must be exactly that long to match
+			' Records sit every _recordLength bytes, so each _data must be exactly that long to match
 			' what LoadFromStream reads back.
 			Array.Copy(chan._data, 0, bufList, pointer, chan._data.Length)
-			pointer += _bufLenght
+			pointer += _recordLength
 		Next
 
 		stream.Write(bufList, 0, bufList.Length)
@@ -159,7 +159,7 @@ Friend NotInheritable Class ChannelList
 				sw.WriteLine(String.Join(delimiter, textTitles))
 
 				For Each chan As Channel In Me
-					sw.Write(CInt(chan.Number))
+					sw.Write(chan.Number)
 					sw.Write(delimiter)
 					sw.Write(My.Resources.CSVDelimitation, chan.Name)
 					sw.Write(delimiter)
@@ -167,7 +167,7 @@ Friend NotInheritable Class ChannelList
 					sw.Write(delimiter)
 					sw.Write(chan.Frequency)
 					sw.Write(delimiter)
-					sw.Write(CInt(chan.VideoPID))
+					sw.Write(chan.VideoPID)
 					sw.Write(delimiter)
 					sw.Write(My.Resources.CSVDelimitation, chan.AudioPIDs)
 					sw.WriteLine()
@@ -223,7 +223,7 @@ Friend NotInheritable Class ChannelList
 	''' <summary>
 	''' Conta quante stazioni presentano errori
 	''' </summary>
-	Friend Function CountActiveChannels() As Integer
+	Friend Function CountChannelsWithErrors() As Integer
 		' Counts channels whose HasErrors returns True.
 		Dim ElementoSenzaPID As Integer = 0
 
@@ -281,12 +281,11 @@ Friend NotInheritable Class ChannelList
 		_isSorted = False
 	End Sub
 
-	Public Function IsSortedByName() As Boolean
+	Public Function IsSortedByNumber() As Boolean
 		' Needs a sort applied first: _sortProperty is Nothing before the first sort and after
 		' RemoveSortCore.
-		Dim FirstLoad As Boolean = (_sortDirection = ListSortDirection.Ascending AndAlso _
-			_sortProperty.Name = PrimaryPropertyName)
-		Return FirstLoad
+		Return _sortDirection = ListSortDirection.Ascending AndAlso _
+			_sortProperty.Name = PrimaryPropertyName
 	End Function
 
 	''' <summary>
@@ -309,7 +308,7 @@ Friend NotInheritable Class ChannelList
 
 	Private Function CompareChannel(channel1 As Channel, channel2 As Channel) As Integer
 		Dim result As Integer = CompareChannelAsc(channel1, channel2)
-		If _sortDirection = ListSortDirection.Descending Then result = 0 - result
+		If _sortDirection = ListSortDirection.Descending Then result = -result
 		Return result
 	End Function
 
@@ -355,7 +354,7 @@ Friend NotInheritable Class ChannelList
 	''' <summary>
 	''' Attiva ordinamento primario
 	''' </summary>
-	Public Sub SortByName()
+	Public Sub SortByNumber()
 		Try
 			' reverts back to the default sort
 			Dim propColl As PropertyDescriptorCollection = TypeDescriptor.GetProperties(GetType(Channel))

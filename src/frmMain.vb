@@ -1,4 +1,4 @@
-Imports CountryChannelTable
+Imports RTDChannelEditor.CountryChannelTable
 Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.Text
@@ -191,17 +191,7 @@ Public Class frmMain
 
                 If Not .ShowDialog = System.Windows.Forms.DialogResult.OK Then Return False
 
-                Dim path As String = .FileName, ext As String
-
-                If .FilterIndex = 2 Then
-                    ext = ".txt"
-                ElseIf .FilterIndex = 3 Then
-                    ext = ".csv"
-                Else
-                    ext = ".txt"
-                End If
-
-                list.ExportText(path, vbTab)
+                list.ExportText(.FileName, vbTab)
 
                 Return True
             End With
@@ -342,10 +332,8 @@ Public Class frmMain
 
     Private Function CloseChannelList() As Boolean
         If list.IsModified Then
-            ' AbortRetryIgnore is 2 and YesNoCancel is 3, so the combined style is 3 and the box
-            ' shows Yes, No and Cancel. If no case matches, the function returns False and the
-            ' list stays open.
-            Select Case MsgBox("Should channel list changes be saved?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
+            ' If no case matches, the function returns False and the list stays open.
+            Select Case MsgBox("Should channel list changes be saved?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
                 ' With no file path this opens the save dialog. Cancelling that dialog, or a
                 ' failed save, keeps the list open.
                 Case MsgBoxResult.Yes : Return SaveAs(filepath)
@@ -550,9 +538,9 @@ Public Class frmMain
         Dim sb As New StringBuilder
         For Each col As DataGridViewColumn In dgv.Columns
             sb.Append(col.Width)
-            ' Chr(124) is '|'. Example: widths 103, 143 and 103 give "103|143|103" once the
-            ' trailing separator is removed.
-            sb.Append(Chr(124))
+            ' Example: widths 103, 143 and 103 give "103|143|103" once the trailing separator is
+            ' removed.
+            sb.Append("|"c)
         Next
         If sb.Length > 0 Then sb.Length -= 1
         Return sb.ToString
@@ -560,7 +548,7 @@ Public Class frmMain
 
     Private Sub RestoreColumnWidths(ByVal dgv As DataGridView, ByVal str As String)
         If String.IsNullOrEmpty(str) Then Return
-        Dim values() As String = str.Split(Chr(124))
+        Dim values() As String = str.Split("|"c)
 
         ' A saved string with a different column count is ignored as a whole.
         If values.Length <> dgv.Columns.Count Then Return
@@ -584,7 +572,7 @@ Public Class frmMain
 
     Private Sub UpdateStatusBar()
         lblCount.Text = "Channels list count: " & list.Count
-        lblErrors.Text = "Channels with errors: " & list.CountActiveChannels()
+        lblErrors.Text = "Channels with errors: " & list.CountChannelsWithErrors()
     End Sub
 
 #End Region

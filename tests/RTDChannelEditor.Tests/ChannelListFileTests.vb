@@ -59,10 +59,10 @@ Public Class ChannelListFileTests
     End Sub
 
     <Fact>
-    Public Sub CountActiveChannels_CountsRecordsWithNoName()
+    Public Sub CountChannelsWithErrors_CountsRecordsWithNoName()
         Dim list As ChannelList = Load(Record(1, "One", 0), Record(2, "", 0), Record(3, "Three", 0))
 
-        Assert.Equal(1, list.CountActiveChannels())
+        Assert.Equal(1, list.CountChannelsWithErrors())
         Assert.Equal("--RTD--", list(1).Name)
     End Sub
 
