@@ -150,7 +150,7 @@ Public Class Channel
 
             ' !!! IMPORTANT! Zero all remaining code
             For i As Integer = NAME_OFFSET + chNameLength To NAME_OFFSET + NAME_MAX_LEN
-                _data(i) = CByte(0)
+                _data(i) = 0
             Next i
             ' Set the Owner as Modified
             _owner.IsModified = True
@@ -174,7 +174,7 @@ Public Class Channel
     Public ReadOnly Property FrequencyMHz() As Double
         Get
             ' A stored 506000000 gives 506.0.
-            Return Frequency / CDbl(1000000)
+            Return Frequency / 1000000
         End Get
     End Property
 

@@ -23,7 +23,7 @@ Public NotInheritable Class CountryChannelTable
         Try
             ' The resource is looked up by the enum member's name; a missing resource throws, and
             ' that is reported through the Catch below.
-            Dim stream As Stream = Assembly.GetExecutingAssembly().GetManifestResourceStream("" & country.ToString() & "")
+            Dim stream As Stream = Assembly.GetExecutingAssembly().GetManifestResourceStream(country.ToString())
             Using reader As New StreamReader(stream)
                 While Not reader.EndOfStream
                     Dim line As String = reader.ReadLine()

@@ -1,15 +1,13 @@
-Imports Microsoft.VisualBasic.CompilerServices
-
 Friend NotInheritable Class Crc32Calculator
 
-    Private Const Poly As UInteger = CUInt(&H4C11DB7)
+    Private Const Poly As UInteger = &H4C11DB7UI
 
     ''' <summary>
     ''' MSB-first with polynomial 04C11DB7, initial value FFFFFFFF and no final XOR, which are the
     ''' CRC-32/MPEG-2 parameters; empty input returns FFFFFFFF.
     ''' </summary>
     Public Shared Function ComputeCrc32(abyData As Byte()) As UInteger
-        Dim crc As UInteger = 4294967295UI
+        Dim crc As UInteger = &HFFFFFFFFUI
         For Each dataByte As Byte In abyData
             crc = UpdateCrc(dataByte, crc)
         Next

@@ -1,5 +1,4 @@
 Public NotInheritable Class PacketHeader
-	Inherits [Object]
 	Private _numberSignature As Integer
 	Private _stringSignature As String = String.Empty
 

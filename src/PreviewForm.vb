@@ -22,9 +22,9 @@ Friend NotInheritable Class PreviewForm
 	End Sub
 
 #Region " I/O "
-	Private Sub f_export_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub PreviewForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		' Puts the application title in front of the caption set in the designer.
-		Text = GetAppTitle() + " " + "-" + " " + Me.Text
+		Text = GetAppTitle() & " - " & Me.Text
 		Me.lblEtichetta.Text = My.Resources.ExportResult
 	End Sub
 
