@@ -20,16 +20,16 @@ Partial Class PreviewForm
 		Me.components = New System.ComponentModel.Container()
 		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PreviewForm))
 		Me.PD = New System.Drawing.Printing.PrintDocument()
-		Me.cmdChiudi = New CustomButton()
+		Me.cmdChiudi = New System.Windows.Forms.Button()
 		Me.txtMessage = New System.Windows.Forms.TextBox()
 		Me.PPW = New System.Windows.Forms.PrintPreviewDialog()
-		Me.cmdPrint = New CustomButton()
+		Me.cmdPrint = New System.Windows.Forms.Button()
 		Me.PictureBox1 = New System.Windows.Forms.PictureBox()
 		Me.lblEtichetta = New System.Windows.Forms.Label()
-		Me.cmdSaveToFile = New CustomButton()
-		Me.cmdCopy = New CustomButton()
+		Me.cmdSaveToFile = New System.Windows.Forms.Button()
+		Me.cmdCopy = New System.Windows.Forms.Button()
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-		Me.cmdSendMail = New CustomButton()
+		Me.cmdSendMail = New System.Windows.Forms.Button()
 		CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
 		Me.SuspendLayout()
 		'
@@ -37,10 +37,10 @@ Partial Class PreviewForm
 		'
 		Me.cmdChiudi.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
 		Me.cmdChiudi.DialogResult = System.Windows.Forms.DialogResult.Cancel
-		Me.cmdChiudi.ApplyImage(CType(resources.GetObject("cmdChiudi.Image"), System.Drawing.Image))
+		Me.cmdChiudi.Image = CType(resources.GetObject("cmdChiudi.Image"), System.Drawing.Image)
 		Me.cmdChiudi.Location = New System.Drawing.Point(512, 314)
 		Me.cmdChiudi.Name = "cmdChiudi"
-		Me.cmdChiudi.ApplySize(New System.Drawing.Size(38, 37))
+		Me.cmdChiudi.Size = New System.Drawing.Size(38, 37)
 		Me.cmdChiudi.TabIndex = 5
 		Me.cmdChiudi.TabStop = False
 		Me.ToolTip1.SetToolTip(Me.cmdChiudi, "Chiudi")
@@ -73,10 +73,10 @@ Partial Class PreviewForm
 		'cmdPrint
 		'
 		Me.cmdPrint.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.cmdPrint.ApplyImage(CType(resources.GetObject("cmdPrint.Image"), System.Drawing.Image))
+		Me.cmdPrint.Image = CType(resources.GetObject("cmdPrint.Image"), System.Drawing.Image)
 		Me.cmdPrint.Location = New System.Drawing.Point(67, 314)
 		Me.cmdPrint.Name = "cmdPrint"
-		Me.cmdPrint.ApplySize(New System.Drawing.Size(48, 37))
+		Me.cmdPrint.Size = New System.Drawing.Size(48, 37)
 		Me.cmdPrint.TabIndex = 3
 		Me.cmdPrint.TabStop = False
 		Me.ToolTip1.SetToolTip(Me.cmdPrint, "Stampa")
@@ -104,10 +104,10 @@ Partial Class PreviewForm
 		'cmdSaveToFile
 		'
 		Me.cmdSaveToFile.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.cmdSaveToFile.ApplyImage(CType(resources.GetObject("cmdSaveToFile.Image"), System.Drawing.Image))
+		Me.cmdSaveToFile.Image = CType(resources.GetObject("cmdSaveToFile.Image"), System.Drawing.Image)
 		Me.cmdSaveToFile.Location = New System.Drawing.Point(125, 314)
 		Me.cmdSaveToFile.Name = "cmdSaveToFile"
-		Me.cmdSaveToFile.ApplySize(New System.Drawing.Size(48, 37))
+		Me.cmdSaveToFile.Size = New System.Drawing.Size(48, 37)
 		Me.cmdSaveToFile.TabIndex = 4
 		Me.cmdSaveToFile.TabStop = False
 		Me.ToolTip1.SetToolTip(Me.cmdSaveToFile, "Salva su file")
@@ -115,10 +115,10 @@ Partial Class PreviewForm
 		'cmdCopy
 		'
 		Me.cmdCopy.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.cmdCopy.ApplyImage(CType(resources.GetObject("cmdCopy.Image"), System.Drawing.Image))
+		Me.cmdCopy.Image = CType(resources.GetObject("cmdCopy.Image"), System.Drawing.Image)
 		Me.cmdCopy.Location = New System.Drawing.Point(10, 314)
 		Me.cmdCopy.Name = "cmdCopy"
-		Me.cmdCopy.ApplySize(New System.Drawing.Size(48, 37))
+		Me.cmdCopy.Size = New System.Drawing.Size(48, 37)
 		Me.cmdCopy.TabIndex = 2
 		Me.cmdCopy.TabStop = False
 		Me.ToolTip1.SetToolTip(Me.cmdCopy, "Copia negli appunti")
@@ -126,10 +126,10 @@ Partial Class PreviewForm
 		'cmdSendMail
 		'
 		Me.cmdSendMail.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.cmdSendMail.ApplyImage(CType(resources.GetObject("cmdSendMail.Image"), System.Drawing.Image))
+		Me.cmdSendMail.Image = CType(resources.GetObject("cmdSendMail.Image"), System.Drawing.Image)
 		Me.cmdSendMail.Location = New System.Drawing.Point(182, 314)
 		Me.cmdSendMail.Name = "cmdSendMail"
-		Me.cmdSendMail.ApplySize(New System.Drawing.Size(48, 37))
+		Me.cmdSendMail.Size = New System.Drawing.Size(48, 37)
 		Me.cmdSendMail.TabIndex = 4
 		Me.cmdSendMail.TabStop = False
 		Me.ToolTip1.SetToolTip(Me.cmdSendMail, "Salva su file")
@@ -162,14 +162,14 @@ Partial Class PreviewForm
 	End Sub
 
 	Friend WithEvents txtMessage As System.Windows.Forms.TextBox
-	Friend WithEvents cmdChiudi As CustomButton
+	Friend WithEvents cmdChiudi As System.Windows.Forms.Button
 	Friend WithEvents lblEtichetta As System.Windows.Forms.Label
 	Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-	Friend WithEvents cmdPrint As CustomButton
+	Friend WithEvents cmdPrint As System.Windows.Forms.Button
 	Friend WithEvents PD As System.Drawing.Printing.PrintDocument
 	Friend WithEvents PPW As System.Windows.Forms.PrintPreviewDialog
-	Friend WithEvents cmdSaveToFile As CustomButton
-	Friend WithEvents cmdCopy As CustomButton
+	Friend WithEvents cmdSaveToFile As System.Windows.Forms.Button
+	Friend WithEvents cmdCopy As System.Windows.Forms.Button
 	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-	Friend WithEvents cmdSendMail As CustomButton
+	Friend WithEvents cmdSendMail As System.Windows.Forms.Button
 End Class
