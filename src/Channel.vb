@@ -135,12 +135,13 @@ Public Class Channel
         End Get
         Set(value As String)
             value = value.Trim()
-            ' The name is cut to NAME_MAX_LEN bytes so it cannot run into the frequency field.
-            Do While System.Text.Encoding.UTF8.GetByteCount(value) > NAME_MAX_LEN
-                value = value.Remove(value.Length - 1)
-            Loop
-            ' The stored length counts UTF-8 bytes, as the getter reads them back.
+            ' The stored length counts UTF-8 bytes, as the getter reads them back. The name is cut
+            ' to NAME_MAX_LEN bytes so it cannot run into the frequency field.
             Dim chNameLength As Integer = System.Text.Encoding.UTF8.GetByteCount(value)
+            Do While chNameLength > NAME_MAX_LEN
+                value = value.Remove(value.Length - 1)
+                chNameLength = System.Text.Encoding.UTF8.GetByteCount(value)
+            Loop
             ' An empty or all-blank name leaves the record unchanged.
             If (chNameLength = 0) Then
                 Return

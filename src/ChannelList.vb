@@ -172,7 +172,6 @@ Friend NotInheritable Class ChannelList
 					sw.Write(My.Resources.CSVDelimitation, chan.AudioPIDs)
 					sw.WriteLine()
 				Next
-				sw.Close()
 			End Using
 			Return True
 		Catch ex As Exception
