@@ -144,6 +144,7 @@ Public Class frmMain
     End Function
 
     Private Function SaveAs(ByVal p As String) As Boolean
+        dgv.EndEdit()
 
         Try
             If String.IsNullOrEmpty(p) Then
@@ -246,6 +247,9 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdMoveDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdMoveDown.Click, MoveDown.Click
+        ' A cell left in edit mode is written first, into its own channel. Left open, the grid
+        ' would write it after the list changed, into whatever channel then stands on its row.
+        dgv.EndEdit()
         Dim items As Channel() = GetSelectedChannels()
         If items.Length = 0 Then Return
 
@@ -267,6 +271,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdMoveUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdMoveUp.Click, MoveUp.Click
+        dgv.EndEdit()
         Dim items As Channel() = GetSelectedChannels()
         If items.Length = 0 Then Return
 
@@ -291,6 +296,7 @@ Public Class frmMain
 #Region "Tools menu command events"
 
     Private Sub RenumberToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RenumberToolStripMenuItem.Click, RenumberToolStrip.Click
+        dgv.EndEdit()
 
         Dim items As Channel() = GetSelectedChannels()
         If items.Length = 0 Then Return
@@ -425,6 +431,7 @@ Public Class frmMain
     End Function
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdDelete.Click, DeleteToolStripMenuItem.Click
+        dgv.EndEdit()
         Dim items As Channel() = GetSelectedChannels()
         For Each d As Channel In items
             ' A channel inside the list has list as its owner, and one taken out has none. Paste
@@ -480,6 +487,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPaste.Click, PasteToolStripMenuItem.Click
+        dgv.EndEdit()
         If Not Clipboard.ContainsData("CSV Channels") Then Return
 
         Dim arr() As Channel = CType(Clipboard.GetData("CSV Channels"), Channel())

@@ -90,6 +90,22 @@ Public Class FormTests
         CloseUnsaved(grid)
     End Sub
 
+    ''' <summary>
+    ''' After Open a click on the current row puts its Number cell in edit mode, with nothing typed.
+    ''' </summary>
+    <Fact>
+    Public Sub MoveDown_WithACellInEditMode_KeepsEachChannelsNumber()
+        Dim grid As DataGridView = ShowMainWithChannels()
+        grid.CurrentCell = grid(0, 0)
+        Assert.True(grid.BeginEdit(True))
+
+        SelectRowsAndClick(grid, "cmdMoveDown", 0)
+
+        Assert.Equal("BACD", Names(ChannelsOf(grid)))
+        Assert.Equal({2, 1, 3, 4}, ChannelsOf(grid).Select(Function(c) CInt(c.Number)))
+        CloseUnsaved(grid)
+    End Sub
+
     <Fact>
     Public Sub CopyPaste_EachPasteInsertsItsOwnCopiesAboveTheSelectedRow()
         Dim grid As DataGridView = ShowMainWithChannels()
